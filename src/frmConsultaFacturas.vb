@@ -103,15 +103,15 @@ Public Class frmConsultaFacturas
     ''' Columns are looked up by name, so renaming a designer column breaks this method.
     ''' </summary>
     Private Sub AplicarOrdenColumnas()
-        Me.grid_Facturas.Columns("numero").DisplayIndex = 0
+        Me.grid_Facturas.Columns("Numero").DisplayIndex = 0
         Me.grid_Facturas.Columns("FechaVenta").DisplayIndex = 1
-        Me.grid_Facturas.Columns("refFactura").DisplayIndex = 2
+        Me.grid_Facturas.Columns("RefFactura").DisplayIndex = 2
         Me.grid_Facturas.Columns("clave").DisplayIndex = 3
         Me.grid_Facturas.Columns("Mensaje").DisplayIndex = 4
         Me.grid_Facturas.Columns("Tipo").DisplayIndex = 5
         Me.grid_Facturas.Columns("NomCliente").DisplayIndex = 6
         Me.grid_Facturas.Columns("Impuesto").DisplayIndex = 7
-        Me.grid_Facturas.Columns("Total").DisplayIndex = 8
+        Me.grid_Facturas.Columns("total").DisplayIndex = 8
     End Sub
 
     Private Sub grid_Facturas_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_Facturas.CellClick

@@ -156,12 +156,12 @@ Public Class frmEnvioFactura
     End Sub
     Private Sub AplicarOrdenColumnas()
 
-        grid_Facturas.Columns("numero").DisplayIndex = 0
+        grid_Facturas.Columns("Numero").DisplayIndex = 0
         grid_Facturas.Columns("FechaVenta").DisplayIndex = 1
         grid_Facturas.Columns("Tipo").DisplayIndex = 2
         grid_Facturas.Columns("NomCliente").DisplayIndex = 3
         grid_Facturas.Columns("Impuesto").DisplayIndex = 4
-        grid_Facturas.Columns("Total").DisplayIndex = 5
+        grid_Facturas.Columns("total").DisplayIndex = 5
         grid_Facturas.Columns("Enviar").DisplayIndex = 6
     End Sub
     Private Sub grid_Facturas_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_Facturas.CellClick

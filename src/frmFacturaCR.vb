@@ -114,91 +114,76 @@ Public Class frmFacturaCR
         If txtNombre.Text.Length > 0 Then
             resultado = True
             If txtTipoId.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir un Id", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtNumeroId.Text.Length > 0 Then
-                resultado = True
             Else
-                MsgBox("Tiene que introducir un nombre", MsgBoxStyle.Information, "Campo Obligatorio")
+                MsgBox("Tiene que introducir una Cedula", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtProvincia.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir una Provincia", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtCanton.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir un canton", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtDistrito.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir un Distrito", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtBarrio.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir un Barrio", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtOtrasSenas.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir otras señas", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtTelefono.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir un Telefono", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtCodPais.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir Codigo Pais", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtEmail.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir un Email", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtUsuarioHacienda.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir un Usuario de Hacienda", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtPassHacienda.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir la Clave de hacienda", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtCodCompañia.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir un codigo compañia", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtNomCertificado.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que seleccionar un certificado", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
             End If
             If txtClaveCert.Text.Length > 0 Then
-                resultado = True
             Else
                 MsgBox("Tiene que introducir una clave de certificado", MsgBoxStyle.Information, "Campo Obligatorio")
                 resultado = False
