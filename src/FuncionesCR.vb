@@ -4,7 +4,7 @@ Imports System.Text
 ''' <summary>
 ''' The numbers that identify an electronic document in Costa Rica.
 ''' </summary>
-Module FuncionesCR
+Public Module FuncionesCR
 
     ''' <summary>
     ''' The 20-digit consecutive number: branch (3), terminal (5), document type (2), number (10).

@@ -4,7 +4,7 @@
 ' (Debian package xdg-utils). Only the member that the program calls.
 Namespace Global.System.Diagnostics
 
-    Public Class Process
+    Friend Class Process
         Public Shared Sub Start(archivo As String)
             Shell("xdg-open """ & archivo & """", AppWinStyle.NormalFocus)
         End Sub
