@@ -22,6 +22,25 @@ Public Class ConsultaTests
     End Sub
 
     <Fact>
+    Sub LaVentanaListaLasEnviadasYUnaSinClaveNoSeConsulta()
+        EnvioTests.Base("insert into configuracionregional (nombre) values ('Costa Rica')",
+                        "insert into facturae (NumeroFactura, numerico1, estado, texto1, mensaje) values (1, 1, 1, '00100001010000000001', '202 Accepted'), (2, 1, 0, null, null)")
+        EnvioTests.Venta(1, 1, "1")
+        EnvioTests.Venta(2, 1, "1")
+        Using opciones As New frmOpciones
+            Using ventana As New frmConsultaFacturas
+                ventana.Show()
+                Dim grid As DataGridView = Entorno.Control(Of DataGridView)(ventana, "grid_Facturas")
+                Assert.Equal(1, grid.Rows.Count)
+                Assert.Equal("00100001010000000001", grid.Rows(0).Cells("RefFactura").Value)
+                Assert.Equal("202 Accepted", grid.Rows(0).Cells("Mensaje").Value)
+                Dim clic As Reflection.MethodInfo = GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Assert.Equal({"No se puede consultar"}, Entorno.CerrandoMensajes(Sub() clic.Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Sub ConOtraClaveDeHaciendaNoSeEscribeNiGuardaNada()
         Entorno.NuevaBase("insert into facturae (NumeroFactura, numerico1, estado, texto1, clavedeacceso, mensaje) values (1, 1, 1, '00100001010000000001', '" & New String("5"c, 50) & "', '202 Accepted')")
         Entorno.Emisor("otra")

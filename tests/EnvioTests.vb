@@ -62,6 +62,30 @@ Public Class EnvioTests
     End Sub
 
     <Fact>
+    Sub LaVentanaListaLasPendientesYMarcaTodas()
+        Base("insert into configuracionregional (nombre) values ('Costa Rica')",
+             "insert into facturae (NumeroFactura, numerico1, estado) values (1, 1, 0), (3, 1, 1), (2, 2, 0)")
+        Venta(1, 1, "1")
+        Venta(3, 1, "1")
+        Venta(2, 0, "2", tabla:="_1")
+        Using opciones As New frmOpciones
+            Using ventana As New frmEnvioFactura
+                ventana.Show()
+                Dim grid As DataGridView = Entorno.Control(Of DataGridView)(ventana, "grid_Facturas")
+                Assert.Equal({"1"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(fila) fila.Cells("Numero").Value.ToString))
+                Entorno.Control(Of CheckBox)(ventana, "chkMarcarTodos").Checked = True
+                Assert.Equal("SI", grid.Rows(0).Cells("Enviar").Value)
+                Assert.Equal("1", Entorno.Control(Of TextBox)(ventana, "txtEmailsSeleccionados").Text)
+                Assert.True(Entorno.Control(Of Button)(ventana, "cmdEnviarEmail").Visible)
+
+                Entorno.Control(Of Button)(ventana, "btnTicket").PerformClick()
+                Assert.Equal({"2"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(fila) fila.Cells("Numero").Value.ToString))
+                Assert.Equal("Ticket", grid.Rows(0).Cells("Tipo").Value)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Sub MedioDePagoSegunPago()
         Base()
         For Each pago In {"1", "2", "5", "null"}
