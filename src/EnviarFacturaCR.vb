@@ -321,6 +321,7 @@ Public Class EnviarFacturaCR
                                     IIf(IsDBNull(dr("telefono1")), "88888888", dr("telefono1")),
                                     IIf(IsDBNull(dr("Email")), "yy@yy.com", dr("Email")))
         Else
+            tipoReceptor = "02"
             receptor = New ReceptorCR("CLiente Generico", "02", "3555566667", "506", "88888888", "yy@yy.com")
         End If
         dr.Close()
@@ -374,9 +375,9 @@ Public Class EnviarFacturaCR
             linDet("impuesto_codigo") = ObtenerCodigoImpuesto(dr("codigo"))
             linDet("impuesto_tarifa") = dr("TipoImpuesto")
             linDet("impuesto_monto") = dr("impuesto")
-            ' With tax included, the line amount is price × units. Otherwise impuesto is added:
-            ' 5000 + 650 = 5650.
-            linDet("monto_linea") = IIf(ImpuestoIncluido, dr("precio_unit") * dr("unidades"), (dr("precio_unit") * dr("unidades")) + dr("impuesto"))
+            ' With tax included, the line amount is the sub_total. Otherwise impuesto is added:
+            ' 4500 + 650 = 5150.
+            linDet("monto_linea") = IIf(ImpuestoIncluido, (dr("precio_unit") * dr("unidades")) - dr("Descuento"), (dr("precio_unit") * dr("unidades")) - dr("Descuento") + dr("impuesto"))
 
             ' Tipo_venta "S" counts as a service and anything else as goods. A positive
             ' tipoImpuesto makes the line taxed, and zero or less makes it exempt.

@@ -158,6 +158,8 @@ Public Class frmConsultaFacturas
         Dim documentoXML As New XmlDocument()
         ' The reply file name is the directory, then the reference, then a fixed suffix. For
         ' example, directory "C:\FE" and reference "ABC" give "C:\FE\ABC_07_RespuestaClave.xml".
+        ' When Hacienda gave no XML reply there is no such file, and an empty message is returned.
+        If Not IO.File.Exists(ruta + "_07_RespuestaClave.xml") Then Return mensaje
         documentoXML.Load(ruta + "_07_RespuestaClave.xml")
         Dim resultadosSerie As XmlNodeList = documentoXML.GetElementsByTagName("DetalleMensaje")
         ' Item(0) is Nothing when the reply has no DetalleMensaje element, and then an empty
@@ -175,6 +177,7 @@ Public Class frmConsultaFacturas
     End Sub
 
     Private Sub cmdEnviarEmail_Click(sender As Object, e As EventArgs) Handles cmdEnviarEmail.Click
+        listaVentas.Clear()
         For Each row As DataGridViewRow In grid_Facturas.Rows
             If row.Cells("enviar").Value = "SI" Then
                 listaVentas.Add(row.Cells("numero").Value.ToString)
@@ -184,9 +187,11 @@ Public Class frmConsultaFacturas
             frEspera.Visible = True
             tmrEspera.Enabled = True
             tmrEnvios.Enabled = True
+            cmdEnviarEmail.Enabled = False
             For Each ventas As String In listaVentas
                 EnvioDirecto(ventas, True)
             Next
+            cmdEnviarEmail.Enabled = True
             lblEnviado.Visible = True
         Else
             MsgBox("No ha seleccionado ninguna factura o ticket", MsgBoxStyle.Information, "Enviar Promocion")
@@ -222,9 +227,8 @@ Public Class frmConsultaFacturas
             frEspera.Visible = True
             tmrEspera.Enabled = True
             Dim sw As Boolean = True
-            ' Events, including clicks, are processed inside this loop, so handlers on this form
-            ' can run again before the send finishes. The loop exits once the worker thread has
-            ' ended.
+            ' Events, including clicks, are processed inside this loop. The loop exits once the
+            ' worker thread has ended.
             Do
                 sw = mThreadCarga.IsAlive
                 Application.DoEvents()

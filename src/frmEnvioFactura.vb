@@ -42,9 +42,10 @@ Public Class frmEnvioFactura
 
         cadena = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Informes.accdb"
 
+        Dim con As System.Data.OleDb.OleDbConnection = Nothing
         Try
 
-            Dim con As New System.Data.OleDb.OleDbConnection(cadena)
+            con = New System.Data.OleDb.OleDbConnection(cadena)
 
             con.Open()
             Dim bd As New ConexionBD(con)
@@ -56,16 +57,16 @@ Public Class frmEnvioFactura
                 procesador = rs.Item("list1")
             End If
 
-            con.Close()
-
         Catch ex As Exception
             System.Diagnostics.Process.Start(Application.StartupPath & "\AccessDatabaseEngine.exe")
+        Finally
+            If con IsNot Nothing Then con.Close()
         End Try
 
     End Sub
 
     ''' <summary>
-    ''' Filled from rows marked SI. It is emptied only by the Facturas and Tickets buttons.
+    ''' Filled from rows marked SI on each send. The Facturas and Tickets buttons empty it too.
     ''' </summary>
     Dim listaVentas As New List(Of String)
     Dim nombre_plantilla As String
@@ -190,6 +191,7 @@ Public Class frmEnvioFactura
     End Sub
     Private Sub cmdEnviarEmail_Click(sender As Object, e As EventArgs) Handles cmdEnviarEmail.Click
 
+        listaVentas.Clear()
         For Each dtViendo As DataGridViewRow In grid_Facturas.Rows
             If dtViendo.Cells("enviar").Value = "SI" Then
                 listaVentas.Add(dtViendo.Cells("numero").Value.ToString())
@@ -202,10 +204,19 @@ Public Class frmEnvioFactura
             tmrEspera.Enabled = True
             tmrEnvios.Enabled = True
             ' Each call blocks until its own thread finishes, so the done label shows only after
-            ' the last sale in the list.
+            ' the last sale in the list. The buttons that change the list take no click until then,
+            ' and the sent sales leave the grid.
+            cmdEnviarEmail.Enabled = False
+            btnFactura.Enabled = False
+            btnTicket.Enabled = False
             For Each Item As String In listaVentas
                 Call EnvioDirecto(Item)
             Next
+            cmdEnviarEmail.Enabled = True
+            btnFactura.Enabled = True
+            btnTicket.Enabled = True
+            If esboleta Then cargarGridTickets() Else cargarGridVentas()
+            txtEmailsSeleccionados.Text = 0
 
             lblEnviado.Visible = True
 

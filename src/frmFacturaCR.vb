@@ -258,8 +258,10 @@ Public Class frmFacturaCR
         If UnOpenFileDialog.ShowDialog() = DialogResult.OK Then
 
             txtNomCertificado.Text = Path.GetFileName(UnOpenFileDialog.FileName)
-            'FileIO copiamos
-            FileIO.FileSystem.CopyFile(UnOpenFileDialog.FileName, Application.StartupPath & "\" & Path.GetFileName(UnOpenFileDialog.FileName), True)
+            'FileIO copiamos, salvo que ya este en la carpeta del programa
+            If Path.GetDirectoryName(UnOpenFileDialog.FileName) <> Application.StartupPath Then
+                FileIO.FileSystem.CopyFile(UnOpenFileDialog.FileName, Application.StartupPath & "\" & Path.GetFileName(UnOpenFileDialog.FileName), True)
+            End If
         End If
     End Sub
 
@@ -282,8 +284,9 @@ Public Class frmFacturaCR
         disco = ""
         procesador = ""
         Dim Conex As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Informes.accdb"
+        Dim ConexOleDb As OleDbConnection = Nothing
         Try
-            Dim ConexOleDb As New OleDbConnection(Conex)
+            ConexOleDb = New OleDbConnection(Conex)
             ConexOleDb.Open()
             Dim ConsultaBD As New ConexionBD(ConexOleDb)
             Dim rs As OleDbDataReader
@@ -292,9 +295,10 @@ Public Class frmFacturaCR
                 disco = rs!list2
                 procesador = rs!list1
             End If
-            ConexOleDb.Close()
         Catch ex As Exception
             Process.Start(Application.StartupPath & "\AccessDatabaseEngine.exe")
+        Finally
+            If ConexOleDb IsNot Nothing Then ConexOleDb.Close()
         End Try
     End Sub
 

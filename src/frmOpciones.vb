@@ -36,7 +36,7 @@ Public Class frmOpciones
     ''' the constructor carries on.
     ''' </summary>
     Sub ObtenerDisco_Procesador(ByRef disco As String, ByRef procesador As String)
-        Dim conInf As OleDbConnection
+        Dim conInf As OleDbConnection = Nothing
         disco = ""
         procesador = ""
         Dim strConexionInf As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Informes.accdb"
@@ -51,9 +51,10 @@ Public Class frmOpciones
                 disco = dr_aux!list2
                 procesador = dr_aux!list1
             End If
-            conInf.Close()
         Catch ex As Exception
             Process.Start(Application.StartupPath & "\AccessDatabaseEngine.exe") 'instalar componente access
+        Finally
+            If conInf IsNot Nothing Then conInf.Close()
         End Try
     End Sub
 

@@ -41,6 +41,23 @@ Public Class ConsultaTests
     End Sub
 
     <Fact>
+    Sub LaVentanaSigueCuandoHaciendaNoDaRespuestaXml()
+        EnvioTests.Base("insert into configuracionregional (nombre) values ('Costa Rica')",
+                        "insert into facturae (NumeroFactura, numerico1, estado, texto1, texto2, clavedeacceso, mensaje) values (1, 1, 1, '00100001010000000001', '" & Entorno.CarpetaMes & "', '" & New String("7"c, 50) & "', '202 Accepted')")
+        EnvioTests.Venta(1, 1, "1")
+        Using opciones As New frmOpciones
+            Using ventana As New frmConsultaFacturas
+                ventana.Show()
+                Dim grid As DataGridView = Entorno.Control(Of DataGridView)(ventana, "grid_Facturas")
+                Dim clic As Reflection.MethodInfo = GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                ' The stand-in does not know this key, so it answers 404 with no XML reply.
+                Assert.Equal({"Consulta ventas", "Respuesta Hacienda"}, Entorno.CerrandoMensajes(Sub() clic.Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})))
+            End Using
+        End Using
+        Assert.Equal("404 Not Found", Entorno.Valor("select mensaje from facturae where NumeroFactura=1"))
+    End Sub
+
+    <Fact>
     Sub ConOtraClaveDeHaciendaNoSeEscribeNiGuardaNada()
         Entorno.NuevaBase("insert into facturae (NumeroFactura, numerico1, estado, texto1, clavedeacceso, mensaje) values (1, 1, 1, '00100001010000000001', '" & New String("5"c, 50) & "', '202 Accepted')")
         Entorno.Emisor("otra")

@@ -107,7 +107,8 @@ Public Class Entorno
     End Function
 
     ''' <summary>
-    ''' Runs the action, closing each message box that it shows; returns their captions.
+    ''' Runs the action, closing each message box that it shows (Yes where it asks); returns their
+    ''' captions.
     ''' </summary>
     Public Shared Function CerrandoMensajes(accion As Action) As List(Of String)
         Dim titulos As New List(Of String)
@@ -116,7 +117,8 @@ Public Class Entorno
                                        For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList
                                            If ventana.GetType.Name.Contains("MessageBox") Then
                                                titulos.Add(ventana.Text)
-                                               ventana.Close()
+                                               Dim si As Button = ventana.Controls.OfType(Of Button).FirstOrDefault(Function(boton) boton.Text = "Yes")
+                                               If si IsNot Nothing Then si.PerformClick() Else ventana.Close()
                                            End If
                                        Next
                                    End Sub

@@ -86,6 +86,41 @@ Public Class EnvioTests
     End Sub
 
     <Fact>
+    Sub LaVentanaEnviaCadaVentaMarcadaUnaSolaVez()
+        Base("insert into configuracionregional (nombre) values ('Costa Rica')",
+             "insert into facturae (NumeroFactura, numerico1, estado) values (5, 1, 0), (6, 1, 0)")
+        ' Today's date and time, so that the stand-in has not received these keys from another test.
+        Venta(5, 1, "1", fecha:=Now.ToString("yyyy-MM-dd HH:mm:ss"))
+        Venta(6, 1, "1", fecha:=Now.ToString("yyyy-MM-dd HH:mm:ss"))
+        Using opciones As New frmOpciones
+            Using ventana As New frmEnvioFactura
+                ventana.Show()
+                Dim grid As DataGridView = Entorno.Control(Of DataGridView)(ventana, "grid_Facturas")
+                Dim clic As Reflection.MethodInfo = GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim enviar As Button = Entorno.Control(Of Button)(ventana, "cmdEnviarEmail")
+                clic.Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})
+                ' Enviar and Tickets, pressed while the send runs, are not taken.
+                Using reloj As New Timer With {.Interval = 100}
+                    AddHandler reloj.Tick, Sub()
+                                               enviar.PerformClick()
+                                               Entorno.Control(Of Button)(ventana, "btnTicket").PerformClick()
+                                           End Sub
+                    reloj.Start()
+                    enviar.PerformClick()
+                End Using
+                Assert.Equal({"6"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(fila) fila.Cells("Numero").Value.ToString))
+                Assert.Equal("0", Entorno.Control(Of TextBox)(ventana, "txtEmailsSeleccionados").Text)
+
+                clic.Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})
+                enviar.PerformClick()
+                Assert.Equal(0, grid.Rows.Count)
+            End Using
+        End Using
+        Assert.StartsWith("202", Entorno.Valor("select mensaje from facturae where NumeroFactura=5"))
+        Assert.StartsWith("202", Entorno.Valor("select mensaje from facturae where NumeroFactura=6"))
+    End Sub
+
+    <Fact>
     Sub MedioDePagoSegunPago()
         Base()
         For Each pago In {"1", "2", "5", "null"}
@@ -112,6 +147,7 @@ Public Class EnvioTests
         Assert.Equal("CLiente Generico", generico("Nombre").InnerText)
         Assert.Equal("02", generico("Identificacion")("Tipo").InnerText)
         Assert.Equal("3555566667", generico("Identificacion")("Numero").InnerText)
+        Assert.Equal("02", JObject.Parse(File.ReadAllText(Entorno.Archivo("3", False, "_03_jsonEnvio.txt")))("receptor")("tipoIdentificacion").ToString)
     End Sub
 
     <Fact>
@@ -123,13 +159,13 @@ Public Class EnvioTests
         Linea(1, 30, 1, 2000, 100, 13, 247, "M")
         Linea(1, 40, 3, 100, 0, 0, 0, "M")
         Venta(2, 1, "1", impuestoIncluido:=1)
-        Linea(2, 10, 2, 565, 0, 13, 130, "M")
+        Linea(2, 10, 2, 565, 30, 13, 130, "M")
 
         Dim factura As XmlDocument = Entorno.Enviar("1", False)
         Dim lineas As XmlNodeList = factura.GetElementsByTagName("LineaDetalle")
         Assert.Equal("1130.00000", lineas(0)("MontoTotalLinea").InnerText)
         Assert.Equal("1900.00000", lineas(2)("SubTotal").InnerText)
-        Assert.Equal("2247.00000", lineas(2)("MontoTotalLinea").InnerText)
+        Assert.Equal("2147.00000", lineas(2)("MontoTotalLinea").InnerText)
         Dim esperado As New Dictionary(Of String, String) From {
             {"TotalServGravados", "1000"}, {"TotalServExentos", "300"}, {"TotalMercanciasGravadas", "2000"}, {"TotalMercanciasExentas", "300"},
             {"TotalGravado", "3000"}, {"TotalExento", "600"}, {"TotalVenta", "3600"}, {"TotalDescuentos", "100"}, {"TotalVentaNeta", "3500"},
@@ -138,7 +174,7 @@ Public Class EnvioTests
             Assert.Equal(total.Value & ".00000", Entorno.Texto(factura, total.Key))
         Next
 
-        Assert.Equal("1130.00000", Entorno.Texto(Entorno.Enviar("2", False), "MontoTotalLinea"))
+        Assert.Equal("1100.00000", Entorno.Texto(Entorno.Enviar("2", False), "MontoTotalLinea"))
     End Sub
 
     <Fact>

@@ -34,6 +34,31 @@ Public Class FacturaCRTests
     End Sub
 
     <Fact>
+    Sub UnCertificadoQueYaEstaEnLaCarpetaSeEligeSinCopiarlo()
+        Entorno.NuevaBase("insert into configuracionregional (nombre) values ('Costa Rica')")
+        Dim certificado As String = Path.Combine(Entorno.Carpeta, Entorno.NombreCertificado)
+        Dim contenido() As Byte = File.ReadAllBytes(certificado)
+        Using opciones As New frmOpciones
+            Using ventana As New frmFacturaCR
+                ventana.Show()
+                ' Mono's file dialog: the file name is typed in its editable box, then Open.
+                Using reloj As New Timer With {.Interval = 100}
+                    AddHandler reloj.Tick, Sub()
+                                               For Each dialogo As Form In Application.OpenForms.Cast(Of Form).Where(Function(abierta) abierta.GetType.Name = "DialogForm").ToList
+                                                   dialogo.Controls.OfType(Of ComboBox).First(Function(caja) caja.DropDownStyle = ComboBoxStyle.DropDown).Text = certificado
+                                                   dialogo.Controls.OfType(Of Button).First(Function(boton) boton.Text = "Open").PerformClick()
+                                               Next
+                                           End Sub
+                    reloj.Start()
+                    Entorno.Control(Of Button)(ventana, "btnSelCertificado").PerformClick()
+                End Using
+                Assert.Equal(Entorno.NombreCertificado, Entorno.Control(Of TextBox)(ventana, "txtNomCertificado").Text)
+            End Using
+        End Using
+        Assert.Equal(contenido, File.ReadAllBytes(certificado))
+    End Sub
+
+    <Fact>
     Sub UnCampoQueFaltaNoSeGuardaYCancelarVuelveALoGuardado()
         Entorno.NuevaBase("insert into configuracionregional (nombre) values ('Costa Rica')")
         Entorno.Emisor()
