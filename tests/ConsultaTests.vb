@@ -34,8 +34,7 @@ Public Class ConsultaTests
                 Assert.Equal(1, grid.Rows.Count)
                 Assert.Equal("00100001010000000001", grid.Rows(0).Cells("RefFactura").Value)
                 Assert.Equal("202 Accepted", grid.Rows(0).Cells("Mensaje").Value)
-                Dim clic As Reflection.MethodInfo = GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                Assert.Equal({"No se puede consultar"}, Entorno.CerrandoMensajes(Sub() clic.Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})))
+                Assert.Equal({"No se puede consultar"}, Entorno.CerrandoMensajes(Sub() Entorno.Clic(grid, 0)))
             End Using
         End Using
     End Sub
@@ -49,9 +48,8 @@ Public Class ConsultaTests
             Using ventana As New frmConsultaFacturas
                 ventana.Show()
                 Dim grid As DataGridView = Entorno.Control(Of DataGridView)(ventana, "grid_Facturas")
-                Dim clic As Reflection.MethodInfo = GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 ' The stand-in does not know this key, so it answers 404 with no XML reply.
-                Assert.Equal({"Consulta ventas", "Respuesta Hacienda"}, Entorno.CerrandoMensajes(Sub() clic.Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})))
+                Assert.Equal({"Consulta ventas", "Respuesta Hacienda"}, Entorno.CerrandoMensajes(Sub() Entorno.Clic(grid, 0)))
             End Using
         End Using
         Assert.Equal("404 Not Found", Entorno.Valor("select mensaje from facturae where NumeroFactura=1"))

@@ -102,6 +102,13 @@ Public Class Entorno
         Return documento.GetElementsByTagName(elemento)(indice).InnerText
     End Function
 
+    ''' <summary>
+    ''' A click on the first cell of a grid's row, as the grid raises it.
+    ''' </summary>
+    Public Shared Sub Clic(grid As DataGridView, fila As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, fila)})
+    End Sub
+
     Public Shared Function Control(Of T As Control)(ventana As Form, nombre As String) As T
         Return CType(ventana.Controls.Find(nombre, True)(0), T)
     End Function

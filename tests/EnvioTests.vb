@@ -96,9 +96,8 @@ Public Class EnvioTests
             Using ventana As New frmEnvioFactura
                 ventana.Show()
                 Dim grid As DataGridView = Entorno.Control(Of DataGridView)(ventana, "grid_Facturas")
-                Dim clic As Reflection.MethodInfo = GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Dim enviar As Button = Entorno.Control(Of Button)(ventana, "cmdEnviarEmail")
-                clic.Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})
+                Entorno.Clic(grid, 0)
                 ' Enviar and Tickets, pressed while the send runs, are not taken.
                 Using reloj As New Timer With {.Interval = 100}
                     AddHandler reloj.Tick, Sub()
@@ -111,7 +110,7 @@ Public Class EnvioTests
                 Assert.Equal({"6"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(fila) fila.Cells("Numero").Value.ToString))
                 Assert.Equal("0", Entorno.Control(Of TextBox)(ventana, "txtEmailsSeleccionados").Text)
 
-                clic.Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})
+                Entorno.Clic(grid, 0)
                 enviar.PerformClick()
                 Assert.Equal(0, grid.Rows.Count)
             End Using
