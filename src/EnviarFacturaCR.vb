@@ -346,7 +346,7 @@ Public Class EnviarFacturaCR
         tabla.Columns.Add("detalle_articulo")
         tabla.Columns.Add("precio_unitario")
         tabla.Columns.Add("monto_total")
-        tabla.Columns.Add("nonto_descuento")
+        tabla.Columns.Add("monto_descuento")
         tabla.Columns.Add("naturaleza_descuento")
         tabla.Columns.Add("sub_total")
         tabla.Columns.Add("impuesto_codigo")
@@ -369,7 +369,7 @@ Public Class EnviarFacturaCR
             ' For example, precio_unit 2500 and unidades 2 give monto_total 5000. With descuento
             ' 500, sub_total is 4500.
             linDet("monto_total") = dr("precio_unit") * dr("unidades")
-            linDet("nonto_descuento") = dr("descuento")
+            linDet("monto_descuento") = dr("descuento")
             linDet("naturaleza_descuento") = "Descuento al cliente"
             linDet("sub_total") = (dr("precio_unit") * dr("unidades")) - dr("Descuento")
             linDet("impuesto_codigo") = ObtenerCodigoImpuesto(dr("codigo"))

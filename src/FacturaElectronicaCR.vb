@@ -83,8 +83,8 @@ Public Class FacturaElectronicaCR
             Agregar(linea, "Detalle", fila("detalle_articulo"))
             Agregar(linea, "PrecioUnitario", Importe(fila("precio_unitario")))
             Agregar(linea, "MontoTotal", Importe(fila("monto_total")))
-            If CDec(fila("nonto_descuento")) > 0 Then
-                Agregar(linea, "MontoDescuento", Importe(fila("nonto_descuento")))
+            If CDec(fila("monto_descuento")) > 0 Then
+                Agregar(linea, "MontoDescuento", Importe(fila("monto_descuento")))
                 Agregar(linea, "NaturalezaDescuento", fila("naturaleza_descuento"))
             End If
             Agregar(linea, "SubTotal", Importe(fila("sub_total")))

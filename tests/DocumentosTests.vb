@@ -18,7 +18,7 @@ Public Class DocumentosTests
         Dim datos As New DataSet
         Dim tabla As DataTable = datos.Tables.Add("detalle")
         For Each columna As String In {"numero_linea", "articulo_tipo", "articulo_codigo", "cantidad", "unidad_medida", "detalle_articulo", "precio_unitario", "monto_total",
-                                       "nonto_descuento", "naturaleza_descuento", "sub_total", "impuesto_codigo", "impuesto_tarifa", "impuesto_monto", "monto_linea"}
+                                       "monto_descuento", "naturaleza_descuento", "sub_total", "impuesto_codigo", "impuesto_tarifa", "impuesto_monto", "monto_linea"}
             tabla.Columns.Add(columna)
         Next
         tabla.Rows.Add(1, "04", 10, 2, "Unid", "Arroz", 500, 1000, 0, "Descuento al cliente", 1000, "01", 13, 130, 1130)
