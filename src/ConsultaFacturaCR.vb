@@ -12,13 +12,13 @@ Public Class ConsultaFacturaCR
     Dim ruta As String = Application.StartupPath + "\FacturaE\" + Now.Year.ToString + "-" + Now.Month.ToString
 
 
-    Sub New(_clave As String, _numeroConseutivo As String)
+    Sub New(_clave As String, _numeroConsecutivo As String)
         'Abre la conexion con la BD
         bd = Utilidades.ConexionBD.AbrirConexionXTipoPrograma(tipo_programa)
         con = bd._conexion
         'Fin Abre la conexion con la BD
         clave = _clave
-        numeroConsecutivo = _numeroConseutivo
+        numeroConsecutivo = _numeroConsecutivo
 
         If Not File.Exists(Application.StartupPath + "\FacturaE") Then
 
@@ -52,29 +52,21 @@ Public Class ConsultaFacturaCR
             Else
                 nombreBase = numeroConsecutivo
             End If
-            Dim acessToken As String = ""
-            acessToken = getToken()
+            Dim accessToken As String = getToken()
 
 
-            Dim comu As New FacturacionElectronica.Comunicacion
+            Dim comu As New Comunicacion
 
-            comu.ConsultaEstatus(acessToken, clave)
-            Dim jsonRespuesta As String = ""
-
-            jsonRespuesta = comu.jsonRespuesta
-
+            comu.ConsultaEstatus(accessToken, clave)
 
             ' An earlier reply file with the same name is overwritten.
             Dim sw As StreamWriter = New StreamWriter(ruta + nombreBase + "_06_jsonRespuestaClave.txt")
-            sw.Write(jsonRespuesta)
+            sw.Write(comu.jsonRespuesta)
             sw.Close()
 
             ' The XML reply may be absent; then only the JSON file is written.
             If Not IsNothing(comu.xmlRespuesta) Then
                 comu.xmlRespuesta.Save(ruta + nombreBase + "_07_RespuestaClave.xml")
-
-            Else
-
             End If
 
 
@@ -104,9 +96,8 @@ Public Class ConsultaFacturaCR
 
     Private Sub CrearEmisor()
         '*Carga los datos del Emisor
-        Dim fact As EmisorCR = Nothing
-        Dim cmd As String = "select * from FacturaCostaRica"
-        Dim reader As OleDb.OleDbDataReader = bd.ConsultaBD(cmd)
+        Dim sql As String = "select * from FacturaCostaRica"
+        Dim reader As OleDb.OleDbDataReader = bd.ConsultaBD(sql)
         ' Only the first row is read.
         If reader.Read() Then
 
