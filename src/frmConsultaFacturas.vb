@@ -36,7 +36,7 @@ Public Class frmConsultaFacturas
     End Sub
 
 #Region "Iniciar"
-    Private Sub frmEnvioFactura_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmConsultaFacturas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tabla = New DataSet
         CargarPais()
         ' The form opens on invoices through the button handler, so the button colours and
@@ -44,7 +44,6 @@ Public Class frmConsultaFacturas
         btnFactura_Click(btnFactura, Nothing)
     End Sub
     Public Sub CargarPais()
-        Dim ruta As String = ""
         Dim dr As OleDbDataReader = bd.ConsultaBD("select datoA from relaciones_fijas where indice='PaisFacturaE'")
         If dr.Read = True Then
             ' Only the first row is read. A null value leaves the label empty.
@@ -115,8 +114,6 @@ Public Class frmConsultaFacturas
     End Sub
 
     Private Sub grid_Facturas_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_Facturas.CellClick
-        Dim listaNum As Integer = IIf(txtEmailsSeleccionados.Text.Length = 0, 0, txtEmailsSeleccionados.Text)
-
         If e.RowIndex > -1 Then
             ' DBNull is mapped to an empty string so the length checks below work on every row.
             Dim clave As String = IIf(IsDBNull(grid_Facturas.Rows(e.RowIndex).Cells("clave").Value), "", grid_Facturas.Rows(e.RowIndex).Cells("clave").Value)
@@ -127,8 +124,8 @@ Public Class frmConsultaFacturas
             If clave.Length > 0 And nroRefFactura.Length > 0 Then
                 Dim rpt As DialogResult = MessageBox.Show("¿Consultar la venta " & grid_Facturas.Rows(e.RowIndex).Cells("numero").Value & "?", "Consulta ventas", MessageBoxButtons.YesNo)
                 If rpt = DialogResult.Yes Then
-                    Dim envio As New ConsultaFacturaCR(clave, nroRefFactura)
-                    envio.Consultar()
+                    Dim consulta As New ConsultaFacturaCR(clave, nroRefFactura)
+                    consulta.Consultar()
                     If esboleta = False Then
                         cargarGridVentas()
                     Else
