@@ -2,7 +2,7 @@ Imports Utilidades.Modulos
 Imports Utilidades
 Imports FirmaXadesNet
 Imports FirmaXadesNet.Crypto
-Imports System.io
+Imports System.IO
 
 Public Class frmEnvioFactura
 
@@ -38,9 +38,7 @@ Public Class frmEnvioFactura
         disco = ""
         procesador = ""
 
-        Dim cadena As String
-
-        cadena = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Informes.accdb"
+        Dim cadena As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Informes.accdb"
 
         Dim con As System.Data.OleDb.OleDbConnection = Nothing
         Try
@@ -92,18 +90,17 @@ Public Class frmEnvioFactura
 
     End Sub
     Sub CargarPais()
-        Dim valor As String = ""
-        Dim dt As System.Data.OleDb.OleDbDataReader
+        Dim dr As System.Data.OleDb.OleDbDataReader
 
-        dt = Principal.bd.ConsultaBD("select datoA from relaciones_fijas where indice='PaisFacturaE'")
+        dr = Principal.bd.ConsultaBD("select datoA from relaciones_fijas where indice='PaisFacturaE'")
 
-        If dt.Read Then
+        If dr.Read Then
             ' A DBNull value becomes empty. With no row, the label keeps its designer text.
-            lblPais.Text = IIf(IsDBNull(dt("DatoA")), "", dt("DatoA"))
+            lblPais.Text = IIf(IsDBNull(dr("DatoA")), "", dr("DatoA"))
         End If
 
 
-        dt.Close()
+        dr.Close()
 
     End Sub
     Private Sub cargarGridVentas()
@@ -127,8 +124,8 @@ Public Class frmEnvioFactura
 
         ' The Enviar column is not bound to data, so every rebind has to mark each row NO again.
         ' This must come after the DataSource is set.
-        For Each dtViendo As DataGridViewRow In grid_Facturas.Rows
-            dtViendo.Cells("enviar").Value = "NO"
+        For Each fila As DataGridViewRow In grid_Facturas.Rows
+            fila.Cells("enviar").Value = "NO"
         Next
 
     End Sub
@@ -150,8 +147,8 @@ Public Class frmEnvioFactura
         txtCantidad.Text = tabla.Tables("Ventas").Rows.Count
         Call AplicarOrdenColumnas()
 
-        For Each dtViendo As DataGridViewRow In grid_Facturas.Rows
-            dtViendo.Cells("enviar").Value = "NO"
+        For Each fila As DataGridViewRow In grid_Facturas.Rows
+            fila.Cells("enviar").Value = "NO"
         Next
 
     End Sub
@@ -192,9 +189,9 @@ Public Class frmEnvioFactura
     Private Sub cmdEnviarEmail_Click(sender As Object, e As EventArgs) Handles cmdEnviarEmail.Click
 
         listaVentas.Clear()
-        For Each dtViendo As DataGridViewRow In grid_Facturas.Rows
-            If dtViendo.Cells("enviar").Value = "SI" Then
-                listaVentas.Add(dtViendo.Cells("numero").Value.ToString())
+        For Each fila As DataGridViewRow In grid_Facturas.Rows
+            If fila.Cells("enviar").Value = "SI" Then
+                listaVentas.Add(fila.Cells("numero").Value.ToString())
             End If
         Next
 
