@@ -173,17 +173,14 @@ Public Class EnviarFacturaCR
     Sub Procesa(xmlFactura As XmlDocument)
 
         'Grabamos xml de factura electronica sin firmar 
-        Dim RutaArchivo = (ruta & "\")
-        Dim NombreArchivo = (numeroConsecutivo)
-        Dim xmlsinfirmar = xmlFactura
-        xmlsinfirmar.Save(RutaArchivo & NombreArchivo & "_01_SF.xml")
+        Dim RutaArchivo = ruta & "\"
+        Dim NombreArchivo = numeroConsecutivo
+        xmlFactura.Save(RutaArchivo & NombreArchivo & "_01_SF.xml")
         ' This rewrites the file just saved, as UTF-8 without a byte-order mark, before it is
         ' signed.
         Dim xmlsf As New XmlTextWriter(RutaArchivo & NombreArchivo & "_01_SF.xml", New System.Text.UTF8Encoding(False))
-        xmlsinfirmar.WriteTo(xmlsf)
+        xmlFactura.WriteTo(xmlsf)
         xmlsf.Close()
-
-        xmlsinfirmar = Nothing
 
         'Firmamos XML
         Dim rutaCertificado As String = Application.StartupPath + "\" & NombreCertificado
@@ -212,26 +209,20 @@ Public Class EnviarFacturaCR
         Dim recepcion As New Recepcion With {.emisor = emisor, .receptor = receptor, .clave = numeroClave, .fecha = FechaVenta.ToString("yyyy-MM-ddTHH:mm:sszzz"), .comprobanteXml = EncodeStrToBase64(xmlFirmadoDoc.OuterXml)}
         xmlFirmadoDoc = Nothing
 
-        Dim token As String = ""
         ' getToken rethrows after its message, so a token failure stops here, before anything is
         ' sent or recorded.
-        token = getToken()
+        Dim token As String = getToken()
 
         Dim comunicacion As New Comunicacion
 
         comunicacion.EnvioDatos(token, recepcion)
 
-        Dim textoEnvio As String = ""
-        textoEnvio = comunicacion.jsonEnvio
-        Dim textoRespuesta As String = ""
-        textoRespuesta = comunicacion.jsonRespuesta
-
         Dim streamWriter As New StreamWriter(RutaArchivo & NombreArchivo & "_03_jsonEnvio.txt")
-        streamWriter.Write(textoEnvio)
+        streamWriter.Write(comunicacion.jsonEnvio)
         streamWriter.Close()
 
         streamWriter = New StreamWriter(RutaArchivo & NombreArchivo & "_04_jsonRespuesta.txt")
-        streamWriter.Write(textoRespuesta)
+        streamWriter.Write(comunicacion.jsonRespuesta)
         streamWriter.Close()
 
         ' When there is no XML reply, an empty marker file records that fact.
