@@ -288,9 +288,9 @@ Public Class frmFacturaCR
         Try
             ConexOleDb = New OleDbConnection(Conex)
             ConexOleDb.Open()
-            Dim ConsultaBD As New ConexionBD(ConexOleDb)
+            Dim conexInf As New ConexionBD(ConexOleDb)
             Dim rs As OleDbDataReader
-            rs = ConsultaBD.ConsultaBD("select * from listadostemporal")
+            rs = conexInf.ConsultaBD("select * from listadostemporal")
             If rs.Read Then
                 disco = rs!list2
                 procesador = rs!list1
