@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 8: the status of a sent document, asked with ConsultaFacturaCR as the query window does.
+''' The status of a sent document, asked with ConsultaFacturaCR as the query window does.
 ''' </summary>
 <Collection("Programa")>
 Public Class ConsultaTests

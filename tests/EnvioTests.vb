@@ -1,8 +1,7 @@
 Imports Newtonsoft.Json.Linq
 
 ''' <summary>
-''' Jobs 6 and 7: pending sales sent with EnviarFacturaCR, and the rules that build their
-''' documents.
+''' Pending sales sent with EnviarFacturaCR, and the rules that build their documents.
 ''' </summary>
 <Collection("Programa")>
 Public Class EnvioTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 3: the issuer's data screen.
+''' The issuer's data screen.
 ''' </summary>
 <Collection("Programa")>
 Public Class FacturaCRTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1 and 2: the main window and the choice of the invoicing country.
+''' The main window and the choice of the invoicing country.
 ''' </summary>
 <Collection("Programa")>
 Public Class OpcionesTests
